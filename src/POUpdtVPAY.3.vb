@@ -229,7 +229,7 @@ errExit:
     ''' Spreads the cheque amount over the grid rows in display order, filling each row completely
     ''' before moving to the next.
     ''' </summary>
-    Private Sub DistAmount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DistAmount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DistAmount.Click
         If AddMode < 1 Then Exit Sub
         Call RefrTotal()
 
@@ -287,13 +287,13 @@ errExit:
 
     End Sub
 
-    Private Sub advamnt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub advamnt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles advamnt.TextChanged
 
         If AddMode < 1 Then Exit Sub
         Call RefrTotal()
     End Sub
 
-    Private Sub chkAdvance_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkAdvance_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAdvance.CheckedChanged
         If AddMode < 1 Then Exit Sub
         advamnt.BackColor = IIf(advamnt.ReadOnly = True, Color.WhiteSmoke, Color.White)
         If chkAdvance.Checked Then

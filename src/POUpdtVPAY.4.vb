@@ -257,6 +257,42 @@ Partial Public Class POUpdtVPAY
     End Sub
 
     ''' <summary>
+    ''' The voucher on screen as one HTML page: its header, a row for each selected line and the
+    ''' totals.
+    ''' </summary>
+    Friend Function ConvertToHtml() As String
+        Dim enc As Func(Of Object, String) = Function(v) System.Net.WebUtility.HtmlEncode(v & "")
+        Dim html As New System.Text.StringBuilder
+        html.Append("<html><head><title>Vendor Payment</title></head><body><h2>Vendor Payment</h2><table>")
+        For Each fld As String() In New String()() {
+                New String() {"Branch", brancode.Text}, New String() {"Voucher", vochtype.Text & " " & vochno.Text},
+                New String() {"Date", Format(vochdate.Value, "dd/MMM/yyyy")}, New String() {"Vendor", vendcode.Text & " " & vendname.Text},
+                New String() {"Cash/Bank A/c", corrcode.Text & " " & corrdesc.Text}, New String() {"Cheque #", cheqno.Text},
+                New String() {"Cheque Date", Format(cheqdate.Value, "dd/MMM/yyyy")}, New String() {"Bank Drawn On", cheqdrwn.Text},
+                New String() {"Cheque Amount", cheqamnt.Text}}
+            html.Append("<tr><th align=left>" & enc(fld(0)) & "</th><td>" & enc(fld(1)) & "</td></tr>")
+        Next
+        html.Append("</table><br><table border=1 cellspacing=0><tr><th>Invoice No.</th><th>Invoice Amount</th><th>WH Tax</th><th>Amount Paid</th><th>Balance</th></tr>")
+        For i = 0 To DataGridView1.Rows.Count - 1
+            With DataGridView1.Rows(i)
+                If Val(.Cells("Selected").Value) >= 1 Then
+                    html.Append("<tr><td>" & enc(.Cells("invno").Value) & "</td>")
+                    For Each col As String In New String() {"invamnt", "whtaxamnt", "paidamnt", "invbal"}
+                        html.Append("<td align=right>" & enc(.Cells(col).Value) & "</td>")
+                    Next
+                    html.Append("</tr>")
+                End If
+            End With
+        Next i
+        html.Append("<tr><th>Total</th>")
+        For Each fld As TextBox In New TextBox() {invamnt, whtaxamnt, paidamnt, invbal}
+            html.Append("<th align=right>" & enc(fld.Text) & "</th>")
+        Next
+        html.Append("</tr></table><p>Advance: " & enc(advamnt.Text) & "<br>Net Difference: " & enc(netdiff.Text) & "</p></body></html>")
+        Return html.ToString()
+    End Function
+
+    ''' <summary>
     ''' Lists the vendor's invoices that still owe money, based on every posting except this
     ''' voucher. Leaving this voucher out means its own payments do not reduce the balances offered
     ''' again.
@@ -267,27 +303,27 @@ Partial Public Class POUpdtVPAY
         DataGridView1.Rows.Clear()
         SetupGridView()
 
-        MQuery = "select dt.Invno,sum(isnull(dt.Invamnt,0)) as Invamnt "
+        MQuery = "select dt.Invno,sum(coalesce(dt.Invamnt,0)) as Invamnt "
         MQuery = MQuery & "from ("
         ' Credits to the vendor count as negative, debits as positive, and general-ledger amounts
         ' take their drcrsign. For each refno, the sum is the signed balance.
         MQuery = MQuery & "select a.refno as Invno,a.cramount*-1 as invamnt "
-        MQuery = MQuery & "from gltranlink a where isnull(a.iscancel,0)<=0 and a.cracctcode='" & Replace(Trim(Me.vendcode.Text), "'", "''") & "' "
+        MQuery = MQuery & "from gltranlink a where coalesce(a.iscancel,0)<=0 and a.cracctcode='" & Replace(Trim(Me.vendcode.Text), "'", "''") & "' "
         MQuery = MQuery & "and not(a.vochtype='" & Replace(Trim(Me.vochtype.Text), "'", "''") & "' and a.vochno='" & Replace(Trim(Me.vochno.Text), "'", "''") & "') "
 
         MQuery = MQuery & "union all "
         MQuery = MQuery & "select a.refno as Invno,a.dramount as invamnt "
-        MQuery = MQuery & "from gltranlink a where isnull(a.iscancel,0)<=0 and a.dracctcode='" & Replace(Trim(Me.vendcode.Text), "'", "''") & "' "
+        MQuery = MQuery & "from gltranlink a where coalesce(a.iscancel,0)<=0 and a.dracctcode='" & Replace(Trim(Me.vendcode.Text), "'", "''") & "' "
         MQuery = MQuery & "and not(a.vochtype='" & Replace(Trim(Me.vochtype.Text), "'", "''") & "' and a.vochno='" & Replace(Trim(Me.vochno.Text), "'", "''") & "') "
 
         MQuery = MQuery & "union all "
-        MQuery = MQuery & "select a.refno as Invno,(isnull(a.amount,0)*a.drcrsign) as invamnt "
-        MQuery = MQuery & "from gltran a where isnull(a.iscancel,0)<=0 and a.acctcode='" & Replace(Trim(Me.vendcode.Text), "'", "''") & "' "
+        MQuery = MQuery & "select a.refno as Invno,(coalesce(a.amount,0)*a.drcrsign) as invamnt "
+        MQuery = MQuery & "from gltran a where coalesce(a.iscancel,0)<=0 and a.acctcode='" & Replace(Trim(Me.vendcode.Text), "'", "''") & "' "
         MQuery = MQuery & "and not(a.vochtype='" & Replace(Trim(Me.vochtype.Text), "'", "''") & "' and a.vochno='" & Replace(Trim(Me.vochno.Text), "'", "''") & "') "
         MQuery = MQuery & ") dt "
         ' Only a net credit, meaning a negative sum, is still owed. Order by 1 sorts by invoice
         ' number as text.
-        MQuery = MQuery & "group by dt.invno having sum(isnull(dt.invamnt,0))<0 order by 1 "
+        MQuery = MQuery & "group by dt.invno having sum(coalesce(dt.invamnt,0))<0 order by 1 "
         Dim TMPt1 As DataTable = DBFunctions.getdata(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, MQuery)
         mtranno = 0
         For cnti As Integer = 0 To TMPt1.Rows.Count - 1
@@ -314,7 +350,7 @@ Partial Public Class POUpdtVPAY
 
     End Sub
 
-    Private Sub chkWHTax_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkWHTax_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkWHTax.CheckedChanged
         If AddMode < 1 Then Exit Sub
         Me.whtaxpct.BackColor = IIf(Me.whtaxpct.ReadOnly = True, Color.WhiteSmoke, Color.White)
         ' Unticking makes the percentage read-only and resets it to 0.
@@ -331,7 +367,7 @@ Partial Public Class POUpdtVPAY
         Call RefrTotal()
     End Sub
 
-    Private Sub whtaxpct_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub whtaxpct_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles whtaxpct.TextChanged
         If AddMode < 1 Then Exit Sub
         Call RefrTotal()
     End Sub
