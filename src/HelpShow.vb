@@ -32,7 +32,7 @@ Public Class HelpForm
         Me.cond = cond
         Text = "Help: " & helpname
         Size = New Size(640, 420)
-        StartPosition = FormStartPosition.CenterParent
+        StartPosition = FormStartPosition.CenterScreen
         Controls.Add(DataGridView1)
         Controls.Add(filter)
         If helpname = "vochno" Then

@@ -126,6 +126,16 @@ Partial Public Class POUpdtVPAY
         Call RefrTotal()
     End Sub
 
+    Private Sub DataGridView1_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
+        ' Mono's check box shows a tick only for a True or CheckState value, and a tick stores True,
+        ' which Val reads as -1. A CheckState shows the tick and Val reads it as the 1 or 0 that the
+        ' row sums expect.
+        If e.RowIndex < 0 OrElse DataGridView1.Columns(e.ColumnIndex).Name <> "Selected" Then Exit Sub
+        Dim cell As DataGridViewCell = DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex)
+        If TypeOf cell.Value Is CheckState Then Exit Sub
+        cell.Value = IIf(Val(cell.Value) >= 1 Or Equals(cell.Value, True), CheckState.Checked, CheckState.Unchecked)
+    End Sub
+
     Private Sub DataGridView1_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DataGridView1.DataError
         ' Handling this event stops the grid's own error dialog for a bad cell value. Values are
         ' later read with Val, which turns unreadable text into 0.

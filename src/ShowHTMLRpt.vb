@@ -12,7 +12,7 @@ Public Class ShowHTMLRpt
     Public Sub New()
         Text = "Report"
         Size = New Size(900, 700)
-        StartPosition = FormStartPosition.CenterParent
+        StartPosition = FormStartPosition.CenterScreen
         Dim header As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 32}
         header.Controls.AddRange(New Control() {brancode, doctype, docno})
         Controls.Add(WebBrowser1)

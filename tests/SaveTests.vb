@@ -33,8 +33,8 @@ Public Class SaveTests
         frm.cmdFind.PerformClick()
         frm.cmdEdt.PerformClick()
         frm.ShowOutsInvc.PerformClick()
-        ' Settled by hand: the first invoice's box ticked.
-        frm.DataGridView1.Rows(0).Cells("Selected").Value = 1
+        ' Settled by hand: the first invoice's box ticked (a tick stores True), then its row clicked.
+        frm.DataGridView1.Rows(0).Cells("Selected").Value = True
         Raise(frm.DataGridView1, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
         Assert.Equal(900, Cell(0, "paidamnt"))
         frm.cheqamnt.Text = "900"
