@@ -37,7 +37,7 @@ Partial Public Class POUpdtVPAY
                 MQuery = MQuery & "Where vochtype='" & EscapeSqlText(vochtype.Text) & "' and vochno='" & EscapeSqlText(vochno.Text) & "' and brancode=" & Val(brancode.Text) & " "
                 mErrMessage = DBFunctions.exec_sql(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, MQuery)
                 ' exec_sql returns error text, and empty means success; glmast is updated only
-                ' after gltran succeeds.
+                ' after gltran succeeds, and the links are removed only after both succeed.
                 If Not (Len(Trim(mErrMessage)) > 0) Then
                     MQuery = "Update glmast" & DLLModule.sYearTag & " set "
                     MQuery = MQuery & "iscancel=1,"
@@ -46,7 +46,7 @@ Partial Public Class POUpdtVPAY
                     MQuery = MQuery & "Where vochtype='" & EscapeSqlText(vochtype.Text) & "' and vochno='" & EscapeSqlText(vochno.Text) & "' and brancode=" & Val(brancode.Text) & " "
                     mErrMessage = DBFunctions.exec_sql(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, MQuery)
                 End If
-                ADGLLink.RemoveGLLink(brancode.Text, vochtype.Text, vochno.Text)
+                If Len(Trim(mErrMessage)) = 0 Then ADGLLink.RemoveGLLink(brancode.Text, vochtype.Text, vochno.Text)
                 If Len(Trim(mErrMessage)) > 0 Then
                     misErrors = misErrors + 1
                     txtMessage.Text = mErrMessage

@@ -73,7 +73,9 @@ Partial Public Class POUpdtVPAY
         ' Account lookups and validation only run while adding or editing. In browse mode the
         ' fields just show loaded data.
         If AddMode < 1 Then Exit Sub
-        corrcode.Text = HelpShow("bankcode", Me.Name, corrcode.Text, "acctcode", "")
+        ' An empty result means the lookup was closed without a choice, so the code stays.
+        Dim hstring As String = HelpShow("bankcode", Me.Name, corrcode.Text, "acctcode", "")
+        If Len(Trim(hstring)) > 0 Then corrcode.Text = hstring
         corrcode.Focus()
     End Sub
 
@@ -81,7 +83,8 @@ Partial Public Class POUpdtVPAY
     Private Sub corrcode_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles corrcode.KeyDown
         If AddMode < 1 Then Exit Sub
         If e.KeyCode = Keys.F2 Then
-            corrcode.Text = HelpShow("bankcode", Me.Name, corrcode.Text, "acctcode", "")
+            Dim hstring As String = HelpShow("bankcode", Me.Name, corrcode.Text, "acctcode", "")
+            If Len(Trim(hstring)) > 0 Then corrcode.Text = hstring
             corrcode.Focus()
         End If
     End Sub
@@ -106,7 +109,8 @@ errExit:
 
     Private Sub h_acctcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles h_vendcode.Click
         If AddMode < 1 Then Exit Sub
-        vendcode.Text = HelpShow("vendcode", Me.Name, vendcode.Text, "acctcode", "")
+        Dim hstring As String = HelpShow("vendcode", Me.Name, vendcode.Text, "acctcode", "")
+        If Len(Trim(hstring)) > 0 Then vendcode.Text = hstring
         vendcode.Focus()
     End Sub
 
@@ -115,7 +119,8 @@ errExit:
         If AddMode < 1 Then Exit Sub
 
         If e.KeyCode = Keys.F2 Then
-            vendcode.Text = HelpShow("vendcode", Me.Name, vendcode.Text, "acctcode", "")
+            Dim hstring As String = HelpShow("vendcode", Me.Name, vendcode.Text, "acctcode", "")
+            If Len(Trim(hstring)) > 0 Then vendcode.Text = hstring
             vendcode.Focus()
         End If
     End Sub

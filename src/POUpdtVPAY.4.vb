@@ -344,11 +344,11 @@ Partial Public Class POUpdtVPAY
                 XPrjCost = XPrjCost * (-1)
                 mtranno = mtranno + 1
 
-                ' New rows start unselected with nothing paid and invbal equal to the amount owed.
-                ' tranno here is only the position in this list.
+                ' New rows start unselected with nothing paid, no discount, and valueafterdisc and
+                ' invbal equal to the amount owed. tranno here is only the position in this list.
                 Dim row As String() = New String() {0, cnti + 1, _
                                                     IIf(IsDBNull(TMPt1.Rows(cnti).Item("invno")) = True, " ", TMPt1.Rows(cnti).Item("invno")), _
-                                                    XPrjCost, 0, 0, 0, 0, XPrjCost, 0, XPrjCost}
+                                                    XPrjCost, 0, XPrjCost, 0, 0, XPrjCost, 0, XPrjCost}
                 DataGridView1.Rows.Add(row)
             End If
         Next

@@ -51,7 +51,7 @@ Public Class StartTests
         ' Closed without a choice.
         HelpChoice = Nothing
         Raise(frm.vendcode, "OnKeyDown", New KeyEventArgs(Keys.F2))
-        Assert.Equal("", frm.vendcode.Text)
+        Assert.Equal("V002", frm.vendcode.Text)
     End Sub
 
     <Fact>
@@ -132,6 +132,15 @@ Public Class StartTests
     <Fact>
     Public Sub DeleteCancelsTheVoucherAndDropsItsLinks()
         Assert.Equal("", Sql("insert into gltranlink values (1,'VPAY','00000001','INV-102','V001',10,null,null,0)"))
+        FindVoucher("00000001")
+        ' A cancel that fails (a user name too long for cancuser) keeps the links.
+        Dim user As String = DLLModule.sUserId
+        DLLModule.sUserId = New String("u"c, 31)
+        frm.cmdDel.PerformClick()
+        DLLModule.sUserId = user
+        Assert.StartsWith("Deletion Failed", Shown.Last())
+        Assert.Equal("1", Item("select count(*) from gltranlink where vochtype='VPAY'"))
+        Shown.Clear()
         FindVoucher("00000001")
         frm.cmdDel.PerformClick()
         Assert.Equal({"Are You Sure, Cancel this document ?", "Document Deletion/Cancelled Seccessfully!"}, Shown)
