@@ -46,13 +46,13 @@ Partial Public Class POUpdtVPAY
                     MQuery = MQuery & "Where vochtype='" & EscapeSqlText(vochtype.Text) & "' and vochno='" & EscapeSqlText(vochno.Text) & "' and brancode=" & Val(brancode.Text) & " "
                     mErrMessage = DBFunctions.exec_sql(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, MQuery)
                 End If
-                If Len(Trim(mErrMessage)) = 0 Then ADGLLink.RemoveGLLink(brancode.Text, vochtype.Text, vochno.Text)
                 If Len(Trim(mErrMessage)) > 0 Then
                     misErrors = misErrors + 1
                     txtMessage.Text = mErrMessage
                     MsgBox("Deletion Failed ...... " & Trim(mErrMessage))
                     Exit Sub
                 End If
+                ADGLLink.RemoveGLLink(brancode.Text, vochtype.Text, vochno.Text)
                 MsgBox("Document Deletion/Cancelled Seccessfully!")
                 vochno.Text = ""
                 AddMode = vbEmpty
