@@ -107,7 +107,7 @@ errExit:
         corrcode.Focus()
     End Sub
 
-    Private Sub h_acctcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles h_vendcode.Click
+    Private Sub h_vendcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles h_vendcode.Click
         If AddMode < 1 Then Exit Sub
         Dim hstring As String = HelpShow("vendcode", Me.Name, vendcode.Text, "acctcode", "")
         If Len(Trim(hstring)) > 0 Then vendcode.Text = hstring
@@ -115,7 +115,7 @@ errExit:
     End Sub
 
 
-    Private Sub acctcode_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles vendcode.KeyDown
+    Private Sub vendcode_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles vendcode.KeyDown
         If AddMode < 1 Then Exit Sub
 
         If e.KeyCode = Keys.F2 Then
@@ -125,7 +125,7 @@ errExit:
         End If
     End Sub
 
-    Private Sub acctcode_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles vendcode.LostFocus
+    Private Sub vendcode_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles vendcode.LostFocus
 
         Dim mydt As DataTable
         If AddMode < 1 Then Exit Sub
@@ -170,10 +170,10 @@ errExit:
         End If
     End Sub
 
-    Private Sub corrcode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vendcode.TextChanged
+    Private Sub vendcode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vendcode.TextChanged
 
     End Sub
-    Private Sub Amount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cheqamnt.TextChanged
+    Private Sub cheqamnt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cheqamnt.TextChanged
 
         ' Totals are recalculated on every keystroke, but only in edit mode.
         If AddMode < 1 Then Exit Sub
