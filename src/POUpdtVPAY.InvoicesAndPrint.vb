@@ -30,11 +30,11 @@ Partial Public Class POUpdtVPAY
         MQuery = MQuery & "and b.trantype='" & "INVOICEPAYMENT" & "' "
         MQuery = MQuery & "order by b.tranno "
 
-        Dim t1 As DataTable = DBFunctions.getdata(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, MQuery)
+        Dim mydt As DataTable = DBFunctions.getdata(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, MQuery)
         mtranno = 0
 
-        For cnti As Integer = 0 To t1.Rows.Count - 1
-            If IsDBNull(t1.Rows(cnti).Item("acctcode")) = False Then
+        For cnti As Integer = 0 To mydt.Rows.Count - 1
+            If IsDBNull(mydt.Rows(cnti).Item("acctcode")) = False Then
                 mtranno = mtranno + 1
 
                 ' The values must follow the grid's column order: Selected, tranno, invno,
@@ -42,16 +42,16 @@ Partial Public Class POUpdtVPAY
                 ' paidamnt, invbal. acctcode is selected but not shown. Null amounts show as 0,
                 ' and a null invno shows as a blank.
                 Dim row As String() = New String() {1, _
-                                                IIf(IsDBNull(t1.Rows(cnti).Item("tranno")) = True, 0, t1.Rows(cnti).Item("tranno")), _
-                                                IIf(IsDBNull(t1.Rows(cnti).Item("invno")) = True, " ", t1.Rows(cnti).Item("invno")), _
-                                                IIf(IsDBNull(t1.Rows(cnti).Item("invamnt")) = True, 0, t1.Rows(cnti).Item("invamnt")), _
-                                                IIf(IsDBNull(t1.Rows(cnti).Item("discamnt")) = True, 0, t1.Rows(cnti).Item("discamnt")), _
-                                                IIf(IsDBNull(t1.Rows(cnti).Item("valueafterdisc")) = True, 0, t1.Rows(cnti).Item("valueafterdisc")), _
-                                                IIf(IsDBNull(t1.Rows(cnti).Item("whtaxpct")) = True, 0, t1.Rows(cnti).Item("whtaxpct")), _
-                                                IIf(IsDBNull(t1.Rows(cnti).Item("whtaxamnt")) = True, 0, t1.Rows(cnti).Item("whtaxamnt")), _
-                                                IIf(IsDBNull(t1.Rows(cnti).Item("valueafterwhtax")) = True, 0, t1.Rows(cnti).Item("valueafterwhtax")), _
-                                                IIf(IsDBNull(t1.Rows(cnti).Item("paidamnt")) = True, 0, t1.Rows(cnti).Item("paidamnt")), _
-                                                IIf(IsDBNull(t1.Rows(cnti).Item("invbal")) = True, 0, t1.Rows(cnti).Item("invbal"))}
+                                                IIf(IsDBNull(mydt.Rows(cnti).Item("tranno")) = True, 0, mydt.Rows(cnti).Item("tranno")), _
+                                                IIf(IsDBNull(mydt.Rows(cnti).Item("invno")) = True, " ", mydt.Rows(cnti).Item("invno")), _
+                                                IIf(IsDBNull(mydt.Rows(cnti).Item("invamnt")) = True, 0, mydt.Rows(cnti).Item("invamnt")), _
+                                                IIf(IsDBNull(mydt.Rows(cnti).Item("discamnt")) = True, 0, mydt.Rows(cnti).Item("discamnt")), _
+                                                IIf(IsDBNull(mydt.Rows(cnti).Item("valueafterdisc")) = True, 0, mydt.Rows(cnti).Item("valueafterdisc")), _
+                                                IIf(IsDBNull(mydt.Rows(cnti).Item("whtaxpct")) = True, 0, mydt.Rows(cnti).Item("whtaxpct")), _
+                                                IIf(IsDBNull(mydt.Rows(cnti).Item("whtaxamnt")) = True, 0, mydt.Rows(cnti).Item("whtaxamnt")), _
+                                                IIf(IsDBNull(mydt.Rows(cnti).Item("valueafterwhtax")) = True, 0, mydt.Rows(cnti).Item("valueafterwhtax")), _
+                                                IIf(IsDBNull(mydt.Rows(cnti).Item("paidamnt")) = True, 0, mydt.Rows(cnti).Item("paidamnt")), _
+                                                IIf(IsDBNull(mydt.Rows(cnti).Item("invbal")) = True, 0, mydt.Rows(cnti).Item("invbal"))}
                 DataGridView1.Rows.Add(row)
             End If
         Next
@@ -70,7 +70,7 @@ Partial Public Class POUpdtVPAY
                 ElseIf Val(Me.DataGridView1.Rows(e.RowIndex).Cells("Selected").Value) >= 1 Then
                     ' Withholding is taken on the invoice amount, not on valueafterdisc. The two
                     ' only agree while the discount stays 0, as it does here.
-                    Dim XDecPlace As Double = Val(Me.DataGridView1.Rows(e.RowIndex).Cells("invamnt").Value)
+                    Dim xinvamnt As Double = Val(Me.DataGridView1.Rows(e.RowIndex).Cells("invamnt").Value)
                     Me.DataGridView1.Rows(e.RowIndex).Cells("discamnt").Value = 0
                     Me.DataGridView1.Rows(e.RowIndex).Cells("valueafterdisc").Value = Val(Me.DataGridView1.Rows(e.RowIndex).Cells("invamnt").Value)
                     Me.DataGridView1.Rows(e.RowIndex).Cells("whtaxpct").Value = 0
@@ -99,7 +99,7 @@ Partial Public Class POUpdtVPAY
                         xwhtaxpct = Val(Me.DataGridView1.Rows(e.RowIndex).Cells("whtaxpct").Value)
                         ' Math.Round to 0 places uses banker's rounding, so an exact .5 goes to
                         ' the even unit. For example, 246.5 becomes 246 and 247.5 becomes 248.
-                        xwhtaxamnt = Math.Round(XDecPlace * CommModule.Calc_Divide(xwhtaxpct, 100), 0)
+                        xwhtaxamnt = Math.Round(xinvamnt * CommModule.Calc_Divide(xwhtaxpct, 100), 0)
                         Me.DataGridView1.Rows(e.RowIndex).Cells("whtaxamnt").Value = xwhtaxamnt
                     End If
                     Me.DataGridView1.Rows(e.RowIndex).Cells("valueafterwhtax").Value = Val(Me.DataGridView1.Rows(e.RowIndex).Cells("valueafterdisc").Value) - Val(Me.DataGridView1.Rows(e.RowIndex).Cells("whtaxamnt").Value)
@@ -154,7 +154,7 @@ Partial Public Class POUpdtVPAY
             If Me.DataGridView1.ReadOnly = False And Me.DataGridView1.RowCount > 0 And e.RowIndex >= 0 Then
                 If IsDBNull(Me.DataGridView1.Rows(e.RowIndex).Cells("Selected").Value) = True Then
                 ElseIf Val(Me.DataGridView1.Rows(e.RowIndex).Cells("Selected").Value) >= 1 Then
-                    Dim XDecPlace As Double = Val(Me.DataGridView1.Rows(e.RowIndex).Cells("invamnt").Value)
+                    Dim xinvamnt As Double = Val(Me.DataGridView1.Rows(e.RowIndex).Cells("invamnt").Value)
                     Me.DataGridView1.Rows(e.RowIndex).Cells("discamnt").Value = 0
                     Me.DataGridView1.Rows(e.RowIndex).Cells("valueafterdisc").Value = Val(Me.DataGridView1.Rows(e.RowIndex).Cells("invamnt").Value)
                     Me.DataGridView1.Rows(e.RowIndex).Cells("whtaxpct").Value = 0
@@ -178,7 +178,7 @@ Partial Public Class POUpdtVPAY
                         Me.DataGridView1.Rows(e.RowIndex).Cells("whtaxamnt").Value = 0
                     Else
                         xwhtaxpct = Val(Me.DataGridView1.Rows(e.RowIndex).Cells("whtaxpct").Value)
-                        xwhtaxamnt = Math.Round(XDecPlace * CommModule.Calc_Divide(xwhtaxpct, 100), 0)
+                        xwhtaxamnt = Math.Round(xinvamnt * CommModule.Calc_Divide(xwhtaxpct, 100), 0)
                         Me.DataGridView1.Rows(e.RowIndex).Cells("whtaxamnt").Value = xwhtaxamnt
                     End If
                     Me.DataGridView1.Rows(e.RowIndex).Cells("valueafterwhtax").Value = Val(Me.DataGridView1.Rows(e.RowIndex).Cells("valueafterdisc").Value) - Val(Me.DataGridView1.Rows(e.RowIndex).Cells("whtaxamnt").Value)
@@ -334,21 +334,21 @@ Partial Public Class POUpdtVPAY
         ' Only a net credit, meaning a negative sum, is still owed. Order by 1 sorts by invoice
         ' number as text.
         MQuery = MQuery & "group by dt.invno having sum(coalesce(dt.invamnt,0))<0 order by 1 "
-        Dim TMPt1 As DataTable = DBFunctions.getdata(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, MQuery)
+        Dim mydt As DataTable = DBFunctions.getdata(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, MQuery)
         mtranno = 0
-        For cnti As Integer = 0 To TMPt1.Rows.Count - 1
-            If IsDBNull(TMPt1.Rows(cnti).Item("Invno")) = False Then
-                Dim XPrjCost As Double = IIf(IsDBNull(TMPt1.Rows(cnti).Item("invamnt")) = True, 0, TMPt1.Rows(cnti).Item("invamnt"))
+        For cnti As Integer = 0 To mydt.Rows.Count - 1
+            If IsDBNull(mydt.Rows(cnti).Item("Invno")) = False Then
+                Dim xinvamnt As Double = IIf(IsDBNull(mydt.Rows(cnti).Item("invamnt")) = True, 0, mydt.Rows(cnti).Item("invamnt"))
                 ' Flips the sign so amounts owed show as positive. For example, an invoice credit
                 ' of 1000 and a payment debit of 400 sum to -600, which shows as 600.
-                XPrjCost = XPrjCost * (-1)
+                xinvamnt = xinvamnt * (-1)
                 mtranno = mtranno + 1
 
                 ' New rows start unselected with nothing paid, no discount, and valueafterdisc and
                 ' invbal equal to the amount owed. tranno here is only the position in this list.
                 Dim row As String() = New String() {0, cnti + 1, _
-                                                    IIf(IsDBNull(TMPt1.Rows(cnti).Item("invno")) = True, " ", TMPt1.Rows(cnti).Item("invno")), _
-                                                    XPrjCost, 0, XPrjCost, 0, 0, XPrjCost, 0, XPrjCost}
+                                                    IIf(IsDBNull(mydt.Rows(cnti).Item("invno")) = True, " ", mydt.Rows(cnti).Item("invno")), _
+                                                    xinvamnt, 0, xinvamnt, 0, 0, xinvamnt, 0, xinvamnt}
                 DataGridView1.Rows.Add(row)
             End If
         Next

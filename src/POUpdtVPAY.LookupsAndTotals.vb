@@ -238,8 +238,8 @@ errExit:
         If AddMode < 1 Then Exit Sub
         Call RefrTotal()
 
-        Dim nvatamnt As Double = 0
-        nvatamnt = Val(cheqamnt.Text)
+        Dim nRemaining As Double = 0
+        nRemaining = Val(cheqamnt.Text)
         For i = 0 To DataGridView1.Rows.Count - 1
             ' Earlier selections and amounts are wiped, so the distribution always starts from an
             ' empty allocation.
@@ -275,14 +275,14 @@ errExit:
 
             ' Once the remaining cheque amount fits in this row, it takes all of it and the
             ' remainder becomes 0. Every later row is still marked selected, with 0 paid.
-            If nValueAfterWHTax >= nvatamnt Then
+            If nValueAfterWHTax >= nRemaining Then
                 DataGridView1.Rows(i).Cells("selected").Value = 1
-                DataGridView1.Rows(i).Cells("paidamnt").Value = nvatamnt
-                nvatamnt = 0
+                DataGridView1.Rows(i).Cells("paidamnt").Value = nRemaining
+                nRemaining = 0
             Else
                 DataGridView1.Rows(i).Cells("selected").Value = 1
                 DataGridView1.Rows(i).Cells("paidamnt").Value = Val(DataGridView1.Rows(i).Cells("valueafterwhtax").Value)
-                nvatamnt = nvatamnt - Val(DataGridView1.Rows(i).Cells("valueafterwhtax").Value)
+                nRemaining = nRemaining - Val(DataGridView1.Rows(i).Cells("valueafterwhtax").Value)
             End If
             ' Example: 950 after tax with 550 paid leaves a row balance of 400.
             DataGridView1.Rows(i).Cells("invbal").Value = Val(DataGridView1.Rows(i).Cells("valueafterwhtax").Value) - Val(DataGridView1.Rows(i).Cells("paidamnt").Value)
@@ -318,10 +318,10 @@ errExit:
     ''' DistAmount_Click. DataPropertyName ties each column to the same-named data column.
     ''' </summary>
     Private Sub SetupGridView()
-        Dim Col1 As New DataGridViewCheckBoxColumn()
+        Dim selected As New DataGridViewCheckBoxColumn()
         Dim tranno, invno As DataGridViewTextBoxColumn
         Dim whtaxpct, whtaxamnt, invamnt, valueafterwhtax, discamnt, ValueafterDisc, paidamnt, invbal As DataGridViewNumericTextBoxColumn
-        With Col1
+        With selected
             .HeaderText = "Selected"
             .Name = "Selected"
             .DataPropertyName = "Selected"
@@ -498,7 +498,7 @@ errExit:
             .AllowUserToResizeColumns = True
             ' Cleared first so repeated setup calls do not add duplicate columns.
             .Columns.Clear()
-            .Columns.Add(Col1)
+            .Columns.Add(selected)
             .Columns.Add(tranno)
             .Columns.Add(invno)
             .Columns.Add(invamnt)

@@ -153,18 +153,18 @@ Partial Public Class POUpdtVPAY
     ''' Warns, and counts an error in misErrors, when the voucher date falls in the posted period.
     ''' </summary>
     Private Sub ChkPostPeriod()
-        Dim D1 As String
+        Dim mvochdate As String
         ' The yyyyMMdd form makes the text comparison below follow date order, provided postdate
         ' is stored the same way.
-        D1 = Format(vochdate.Value, "yyyyMMdd")
-        Dim J1 As String
-        J1 = ""
-        J1 = DBFunctions.getitem(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, "select max(postdate) as postdate from adposting ")
-        If IsDBNull(J1) Then
+        mvochdate = Format(vochdate.Value, "yyyyMMdd")
+        Dim mpostdate As String
+        mpostdate = ""
+        mpostdate = DBFunctions.getitem(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, "select max(postdate) as postdate from adposting ")
+        If IsDBNull(mpostdate) Then
         Else
             ' An empty result means nothing is posted yet, so no date is blocked.
-            If Len(Trim(J1)) > 0 Then
-                If D1 <= Trim(J1) Then
+            If Len(Trim(mpostdate)) > 0 Then
+                If mvochdate <= Trim(mpostdate) Then
                     Dim xxx As VariantType
                     xxx = MsgBox("Cannot enter transactions in Posted Period", MsgBoxStyle.OkOnly, "WARNING")
                     misErrors = misErrors + 1
