@@ -239,7 +239,6 @@ Partial Public Class POUpdtVPAY
         MQuery = MQuery & "and b.acctcode<>a.corrcode "
         MQuery = MQuery & "order by b.tranno "
 
-        Dim mydata1 As New DataTable("RptTable")
         Dim mydataTable1 As DataTable = DBFunctions.getdata(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, MQuery)
         ' With no lines the user gets a message and no report opens.
         If mydataTable1.Rows.Count <= 0 Then

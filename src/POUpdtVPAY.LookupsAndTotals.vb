@@ -251,7 +251,6 @@ errExit:
         ' Brings the header totals back to zero before rows are refilled.
         Call RefrTotal()
         Dim nValueAfterWHTax As Double
-        Dim ValueAfterDisc As Double
         For i = 0 To DataGridView1.Rows.Count - 1
             DataGridView1.Rows(i).Cells("whtaxamnt").Value = 0
             ' Per-row tax is the invoice balance times the header percentage, rounded to 2 places.
@@ -266,7 +265,6 @@ errExit:
             - Val(DataGridView1.Rows(i).Cells("whtaxamnt").Value)
             DataGridView1.Rows(i).Cells("paidamnt").Value = 0
             nValueAfterWHTax = 0
-            ValueAfterDisc = 0
             If IsDBNull(DataGridView1.Rows(i).Cells("valueafterwhtax").Value) Then
                 DataGridView1.Rows(i).Cells("valueafterwhtax").Value = 0
             Else

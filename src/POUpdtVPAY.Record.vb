@@ -165,8 +165,7 @@ Partial Public Class POUpdtVPAY
             ' An empty result means nothing is posted yet, so no date is blocked.
             If Len(Trim(mpostdate)) > 0 Then
                 If mvochdate <= Trim(mpostdate) Then
-                    Dim xxx As VariantType
-                    xxx = MsgBox("Cannot enter transactions in Posted Period", MsgBoxStyle.OkOnly, "WARNING")
+                    MsgBox("Cannot enter transactions in Posted Period", MsgBoxStyle.OkOnly, "WARNING")
                     misErrors = misErrors + 1
                 End If
             End If
