@@ -239,9 +239,9 @@ Partial Public Class POUpdtVPAY
         MQuery = MQuery & "and b.acctcode<>a.corrcode "
         MQuery = MQuery & "order by b.tranno "
 
-        Dim mydataTable1 As DataTable = DBFunctions.getdata(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, MQuery)
+        Dim mydt As DataTable = DBFunctions.getdata(DBFunctions.dsnCompType, DBFunctions.dsnCompStr, MQuery)
         ' With no lines the user gets a message and no report opens.
-        If mydataTable1.Rows.Count <= 0 Then
+        If mydt.Rows.Count <= 0 Then
             Me.Cursor = Cursors.Default
             MsgBox("Data not exist for selected criteria")
             Exit Sub
